@@ -153,9 +153,9 @@ Public Class ADB_메인
         결과값 = pProcess.StandardOutput.ReadToEnd()
 
         Dim ExitCode As Integer
-        ' ReadToEnd returns once output closes, which can come before the process exits. A process
-        ' still running is stopped and counted as a failure.
-        If Not pProcess.HasExited Then
+        ' ReadToEnd returns once output closes, which can come before the process exits, so the exit
+        ' is waited for up to 5 seconds. A process still running then is stopped and counted as a failure.
+        If Not pProcess.WaitForExit(5000) Then
             If pProcess.Responding Then
                 Try : pProcess.CloseMainWindow() : Catch ex As Exception : End Try
             Else
