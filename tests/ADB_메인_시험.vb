@@ -159,6 +159,7 @@ Public Class ADB_메인_시험
     <Fact>
     Public Sub 교체는_체크된_ADB를_고른_원본으로_바꾸고_adb를_멈춘다()
         Dim 원본 As String = Path.Combine(원본폴더, "녹스_Adb.exe")
+        ' 고른 원본은 다른 adb 와 바이트가 달라야 교체가 보인다.
         File.AppendAllText(원본, "녹스")
         Dim 지니 As String = 등록("SOFTWARE\Genymobile\Genymotion", "Genymotion", Nothing)
         Dim 블루 As String = 등록("SOFTWARE\BlueStacks", "BlueStacks/", Nothing) & "HD-ADB.exe"
@@ -192,6 +193,7 @@ Public Class ADB_메인_시험
     Public Sub 교체를_거절하거나_원본이_없으면_아무것도_바뀌지_않는다()
         Dim 블루 As String = 등록("SOFTWARE\BlueStacks", "BlueStacks/", "HD-ADB.exe")
         서버_시작(블루)
+        ' 원본이 타겟과 달라야 바뀌지 않은 것이 보인다.
         File.AppendAllText(Path.Combine(원본폴더, "지니_Adb31.exe"), "31")
         열기()
         폼.검색기기_체크_1.Checked = True
