@@ -156,7 +156,7 @@ Public Class ADB_메인
         ' ReadToEnd returns once output closes, which can come before the process exits, so the exit
         ' is waited for up to 5 seconds. A process still running then is stopped and counted as a failure.
         If Not pProcess.WaitForExit(5000) Then
-            If pProcess.Responding Then
+            If pProcess.Responding AndAlso pProcess.MainWindowHandle <> IntPtr.Zero Then
                 Try : pProcess.CloseMainWindow() : Catch ex As Exception : End Try
             Else
                 Try : pProcess.Kill() : Catch ex As Exception : End Try
@@ -165,6 +165,7 @@ Public Class ADB_메인
         Else
             ExitCode = pProcess.ExitCode
         End If
+        pProcess.Dispose()
 
         If ExitCode < 0 Then
             Return "검색실패"
@@ -304,9 +305,10 @@ Public Class ADB_메인
 
         For Each proc In processlist
             ' Process names have no extension and are lowercased here. Kill failures are ignored.
-            If proc.ProcessName.ToLower = "adb" Or proc.ProcessName.ToLower = "nox_adb" Or proc.ProcessName.ToLower = "hd-adb" Then
+            If proc.ProcessName.ToLower = "adb" Or proc.ProcessName.ToLower = "nox_adb" Or proc.ProcessName.ToLower = "hd-adb" Or proc.ProcessName.ToLower = "adb2" Or proc.ProcessName.ToLower = "adb3" Or proc.ProcessName.ToLower = "adb4" Then
                 Try
                     proc.Kill()
+                    proc.WaitForExit()
                 Catch ex As Exception
 
                 End Try
