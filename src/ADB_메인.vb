@@ -9,8 +9,6 @@ Public Class ADB_메인
 
     Private Sub 겟_기기()
 
-        Dim headCtrlName As String
-
         Dim i As Integer
 
         ' Only indices 0 to 7 are looked up. Index 8 is the copy under the application folder, so
@@ -24,11 +22,9 @@ Public Class ADB_메인
 
             End Try
 
-            headCtrlName = Trim(i)
-
             ' The lookup goes by control name, so every checkbox inside 검색그룹 must be named
             ' 검색기기_체크_0 to 검색기기_체크_8.
-            With 검색그룹.Controls("검색기기_체크_" & headCtrlName)
+            With 검색그룹.Controls("검색기기_체크_" & i)
                 If Not 가상에뮬_디렉토리(i) = "" Then
                     .Enabled = True
                 Else
@@ -53,9 +49,7 @@ Public Class ADB_메인
         ' This loop covers 0 to 8, so the bundled index 8 gets a tooltip too.
         For i = 0 To 8
 
-            headCtrlName = Trim(i)
-
-            With 검색그룹.Controls("검색기기_체크_" & headCtrlName)
+            With 검색그룹.Controls("검색기기_체크_" & i)
 
                 If .Enabled Then
                     Dim 버전 As String
@@ -67,9 +61,9 @@ Public Class ADB_메인
                     ' "0" also stands for an unreadable file. A readable file shows its size in
                     ' whole KB, e.g. 1,536,000 bytes \ 1024 = 1500KB.
                     If 파일크기 = "0" Then
-                        툴팁.SetToolTip(검색그룹.Controls("검색기기_체크_" & headCtrlName), .Tag & vbNewLine & 버전)
+                        툴팁.SetToolTip(검색그룹.Controls("검색기기_체크_" & i), .Tag & vbNewLine & 버전)
                     Else
-                        툴팁.SetToolTip(검색그룹.Controls("검색기기_체크_" & headCtrlName), .Tag & vbNewLine & 버전 & Val(파일크기) \ 1024 & "KB")
+                        툴팁.SetToolTip(검색그룹.Controls("검색기기_체크_" & i), .Tag & vbNewLine & 버전 & Val(파일크기) \ 1024 & "KB")
                     End If
 
                 End If
@@ -88,11 +82,7 @@ Public Class ADB_메인
         ADB그룹.Tag = "타입_옵션_1"
         Dim i As Integer
         For i = 0 To 5
-            Dim headCtrlName As String
-
-            headCtrlName = Trim(i)
-
-            With ADB그룹.Controls("타입_옵션_" & headCtrlName)
+            With ADB그룹.Controls("타입_옵션_" & i)
 
                 Dim 버전 As String
                 Dim 파일크기 As String
@@ -101,9 +91,9 @@ Public Class ADB_메인
                 파일크기 = 겟_파일정보(My.Application.Info.DirectoryPath & "\ADB\" & .Tag)
 
                 If 파일크기 = "0" Then
-                    툴팁.SetToolTip(ADB그룹.Controls("타입_옵션_" & headCtrlName), 버전)
+                    툴팁.SetToolTip(ADB그룹.Controls("타입_옵션_" & i), 버전)
                 Else
-                    툴팁.SetToolTip(ADB그룹.Controls("타입_옵션_" & headCtrlName), 버전 & Val(파일크기) \ 1024 & "KB")
+                    툴팁.SetToolTip(ADB그룹.Controls("타입_옵션_" & i), 버전 & Val(파일크기) \ 1024 & "KB")
                 End If
 
             End With
@@ -149,8 +139,7 @@ Public Class ADB_메인
             Return "파일없음"
         End Try
 
-        Dim 결과값 As String = "0"
-        결과값 = pProcess.StandardOutput.ReadToEnd()
+        Dim 결과값 As String = pProcess.StandardOutput.ReadToEnd()
 
         Dim ExitCode As Integer
         ' ReadToEnd returns once output closes, which can come before the process exits, so the exit
@@ -211,8 +200,8 @@ Public Class ADB_메인
 
     Private Sub 셋_파일교체()
 
-        Dim ADB원본Ctrl As New Control
-        Dim ADB타겟Ctrl As New CheckBox
+        Dim ADB원본Ctrl As Control
+        Dim ADB타겟Ctrl As CheckBox
         ADB원본Ctrl = ADB그룹.Controls(ADB그룹.Tag) '소스 선택
 
         Dim ADB원본파일, ADB타겟파일 As String
@@ -230,10 +219,7 @@ Public Class ADB_메인
         셋_ADB_KILL()
 
         For i = 0 To 8
-            Dim headCtrlName As String
-            headCtrlName = Trim(i)
-
-            ADB타겟Ctrl = 검색그룹.Controls("검색기기_체크_" & headCtrlName) '타켓 선택
+            ADB타겟Ctrl = 검색그룹.Controls("검색기기_체크_" & i) '타켓 선택
 
             If ADB타겟Ctrl.Enabled And ADB타겟Ctrl.Checked Then
 
